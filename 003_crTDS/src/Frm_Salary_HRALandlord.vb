@@ -1,0 +1,3 @@
+Public Class Frm_Salary_HRALandlord
+  Inherits System.Windows.Forms.Form
+End Class
