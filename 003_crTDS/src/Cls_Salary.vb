@@ -39,6 +39,15 @@ Public Class Cls_Salary
   Public PrevTDS As Double
   Public TotalTDS As Double
   Public TDSDifference As Double
+  ''' <summary>
+  ''' The answers of the rent and lender dialogs, with the details kept for a yes.
+  ''' </summary>
+  Public RentExceedsLakh As Boolean
+  Public LandlordPAN As String = ""
+  Public LandlordName As String = ""
+  Public InterestToLender As Boolean
+  Public LenderPAN As String = ""
+  Public LenderName As String = ""
 
   Public SalaryMode As enumSalaryMode = enumSalaryMode.ExistSalary
   ''' <summary>
@@ -49,16 +58,18 @@ Public Class Cls_Salary
   Public ProgramUpdate As Boolean
 
   ''' <summary>
-  ''' The dates and amounts, in a fixed order, for the comparisons below.
+  ''' The dates, amounts and dialogs' answers, in a fixed order, for the comparisons below.
   ''' </summary>
   Private Function f_Figures() As Object()
     Return New Object() {FromDate, ToDate, TotalSalary, Section16_2, Section16_3, IncomeChargeable, TotalOtherIncome,
       TotalGrossIncome, Sec80CCE, Sec80CCF, SecOther, CurTaxableIncome, PrevTaxableIncome, TotalTaxableIncome, IncomeTax,
-      Surcharge, EducationCess, ReliefSec89, NetIncomeTaxPayble, CurTDS, PrevTDS, TotalTDS, TDSDifference}
+      Surcharge, EducationCess, ReliefSec89, NetIncomeTaxPayble, CurTDS, PrevTDS, TotalTDS, TDSDifference,
+      RentExceedsLakh, LandlordPAN, LandlordName, InterestToLender, LenderPAN, LenderName}
   End Function
 
   ''' <summary>
-  ''' True when the employee, the employee's PAN, the dates and the amounts all equal the other's.
+  ''' True when the employee, the employee's PAN, the dates, the amounts and the dialogs' answers
+  ''' all equal the other's.
   ''' </summary>
   Public Function CompareObject(ByVal pSalary As Cls_Salary) As Boolean
     Return SalarySNo = pSalary.SalarySNo AndAlso DeducteeID = pSalary.DeducteeID AndAlso
@@ -66,7 +77,7 @@ Public Class Cls_Salary
   End Function
 
   ''' <summary>
-  ''' True when only the employee's PAN differs: the dates and amounts are the other's.
+  ''' True when only the employee's PAN differs: the dates, amounts and answers are the other's.
   ''' </summary>
   Public Function IsOnlyPANUpdate(ByVal pSalary As Cls_Salary) As Boolean
     Return Employee.PAN <> pSalary.Employee.PAN AndAlso f_Figures().SequenceEqual(pSalary.f_Figures())

@@ -77,6 +77,14 @@ Friend Module Helper
     frm.txtCurTDS.Text = "10300"
   End Sub
 
+  ''' <summary>
+  ''' Raises the control's event as typing or leaving it would, through its On method; returns e.
+  ''' </summary>
+  Friend Function Raise(Of T As EventArgs)(ByVal pCtl As Control, ByVal pStrMethod As String, ByVal e As T) As T
+    pCtl.GetType().GetMethod(pStrMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pCtl, {e})
+    Return e
+  End Function
+
   Private Function TopModal() As Form
     Dim objStack As Collections.Stack = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("ModalWindows", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
     Return If(objStack.Count = 0, Nothing, Control.FromHandle(objStack.Peek()))

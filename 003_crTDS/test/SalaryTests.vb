@@ -196,12 +196,4 @@ Public Class SalaryTests
       frm.cmdCancel.PerformClick()
     End Sub))
   End Sub
-
-  ''' <summary>
-  ''' Raises the control's event as typing or leaving it would, through its On method; returns e.
-  ''' </summary>
-  Private Function Raise(Of T As EventArgs)(ByVal pCtl As Control, ByVal pStrMethod As String, ByVal e As T) As T
-    GetType(Control).GetMethod(pStrMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pCtl, {e})
-    Return e
-  End Function
 End Class
