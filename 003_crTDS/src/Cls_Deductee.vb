@@ -8,7 +8,7 @@ Public Class Cls_Deductee
   ''' </summary>
   Public PANRefNo As String
   Public Name As String
-  Public Category As RENLEZA.TDS.Const.EnumCategory = RENLEZA.TDS.Const.EnumCategory.Others
+  Public Category As RENLEZA.TDS.Const.EnumCategory
 
   Public Function [For](ByVal pbln As Boolean) As String
     Return PANRefNo
