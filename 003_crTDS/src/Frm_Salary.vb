@@ -924,6 +924,7 @@ Public Class Frm_Salary
       Frm.Owner = Me
       Frm.StartPosition = FormStartPosition.CenterParent
       Frm.ShowDialog()
+      Frm.Dispose()
       Frm = Nothing
       Cursor = Cursors.Default
     Catch ex As Exception
@@ -943,6 +944,7 @@ Public Class Frm_Salary
       Frm.Owner = Me
       Frm.StartPosition = FormStartPosition.CenterParent
       Frm.ShowDialog()
+      Frm.Dispose()
       Frm = Nothing
       Cursor = Cursors.Default
     Catch ex As Exception
