@@ -361,7 +361,7 @@ Public Class Frm_Salary
 
       ' The total label is recomputed from the two boxes whenever either changes. In edit modes it
       ' holds the stored value until one of them is edited, which is when this check can fail.
-      If Val(txtCurTaxableIncome.Text) + Val(txtPrevTaxableIncome.Text) <> Val(lblTotalTaxableIncome.Text) Then
+      If Val(Format(Val(txtCurTaxableIncome.Text) + Val(txtPrevTaxableIncome.Text), "0.00")) <> Val(lblTotalTaxableIncome.Text) Then
         MessageBox.Show("Total Taxable Income must be equal Taxable Income of Current Employer and Previous Employer.", gb_strAppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         f_ValidateDetails = False
         Exit Function
@@ -403,7 +403,7 @@ Public Class Frm_Salary
 
       ' In edit modes the total TDS label holds the stored value until a TDS box changes, as with
       ' taxable income above.
-      If Val(txtCurTDS.Text) + Val(txtPrevTDS.Text) <> Val(lblTotalTDS.Text) Then
+      If Val(Format(Val(txtCurTDS.Text) + Val(txtPrevTDS.Text), "0.00")) <> Val(lblTotalTDS.Text) Then
         MessageBox.Show("Total TDS must be equal TDS of Current Employer and Previous Employer.", gb_strAppTitle, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         f_ValidateDetails = False
       End If

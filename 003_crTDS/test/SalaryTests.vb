@@ -144,6 +144,21 @@ Public Class SalaryTests
   End Sub
 
   ''' <summary>
+  ''' Parts in paise whose floating sums are inexact still make their two-decimal totals.
+  ''' </summary>
+  <Test> Public Sub OkTakesTotalsInPaise()
+    RunProgram(201617, Sub(frmCR2) OpenSalary(frmCR2, -1, Sub(frm)
+      FillSalary(frm, 1)
+      frm.txtTotalSalary.Text = "400000.10"
+      frm.txtPrevTaxableIncome.Text = "0.10"
+      frm.txtCurTDS.Text = "10300.10"
+      frm.txtPrevTDS.Text = "0.20"
+      Assert.AreEqual("", MessageOf(AddressOf frm.cmdOK.PerformClick))
+      Assert.IsFalse(frm.Visible)
+    End Sub))
+  End Sub
+
+  ''' <summary>
   ''' Up to 201112 the box is for infra bonds, capped at 20,000; later for the equity scheme, capped
   ''' at 25,000. The links show only after 201516.
   ''' </summary>
