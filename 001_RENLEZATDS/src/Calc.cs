@@ -38,12 +38,12 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(185000) && pIncome <= new decimal(250000))
 							{
-								lIncomeTax = (pIncome - new decimal(185000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = (pIncome - new decimal(185000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
 								// 13000 is 20% of the 65000 between 185000 and 250000.
-								lIncomeTax = new decimal(13000) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(13000) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Woman:
@@ -53,18 +53,18 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(135000) && pIncome <= new decimal(150000))
 							{
-								lIncomeTax = (pIncome - new decimal(135000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(135000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(150000) && pIncome <= new decimal(250000))
 							{
 								// 1500 is 10% of the 15000 between 135000 and 150000.
-								lIncomeTax = new decimal(1500) + (pIncome - new decimal(150000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(1500) + (pIncome - new decimal(150000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
 								// 21500 adds 20% of the next 100000, which is 20000, to the 1500
 								// below.
-								lIncomeTax = new decimal(21500) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(21500) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Others:
@@ -74,17 +74,17 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(100000) && pIncome <= new decimal(150000))
 							{
-								lIncomeTax = (pIncome - new decimal(100000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(100000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(150000) && pIncome <= new decimal(250000))
 							{
 								// 5000 is 10% of the 50000 between 100000 and 150000. The 25000
 								// below adds 20000 for the 20% slab.
-								lIncomeTax = new decimal(5000) + (pIncome - new decimal(150000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(5000) + (pIncome - new decimal(150000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
-								lIncomeTax = new decimal(25000) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(25000) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 					}
@@ -102,12 +102,12 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(195000) && pIncome <= new decimal(250000))
 							{
-								lIncomeTax = (pIncome - new decimal(195000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = (pIncome - new decimal(195000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
 								// 11000 is 20% of the 55000 between 195000 and 250000.
-								lIncomeTax = new decimal(11000) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(11000) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Woman:
@@ -117,17 +117,17 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(145000) && pIncome <= new decimal(150000))
 							{
-								lIncomeTax = (pIncome - new decimal(145000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(145000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(150000) && pIncome <= new decimal(250000))
 							{
 								// Only 5000 of income sits in the 10% slab, which gives the 500
 								// carried up. 20500 adds 20000 for the 20% slab.
-								lIncomeTax = new decimal(500) + (pIncome - new decimal(150000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(500) + (pIncome - new decimal(150000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
-								lIncomeTax = new decimal(20500) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(20500) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Others:
@@ -137,17 +137,17 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(110000) && pIncome <= new decimal(150000))
 							{
-								lIncomeTax = (pIncome - new decimal(110000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(110000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(150000) && pIncome <= new decimal(250000))
 							{
 								// 4000 is 10% of the 40000 between 110000 and 150000, and 24000
 								// adds 20000.
-								lIncomeTax = new decimal(4000) + (pIncome - new decimal(150000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(4000) + (pIncome - new decimal(150000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(250000))
 							{
-								lIncomeTax = new decimal(24000) + (pIncome - new decimal(250000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(24000) + (pIncome - new decimal(250000)) * 0.3m;
 							}
 							break;
 					}
@@ -166,16 +166,16 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(225000) && pIncome <= new decimal(300000))
 							{
-								lIncomeTax = (pIncome - new decimal(225000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(225000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(300000) && pIncome <= new decimal(500000))
 							{
-								lIncomeTax = new decimal(7500) + (pIncome - new decimal(300000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(7500) + (pIncome - new decimal(300000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(500000))
 							{
 								// 47500 is the 7500 from the 10% slab plus 20% of 200000.
-								lIncomeTax = new decimal(47500) + (pIncome - new decimal(500000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(47500) + (pIncome - new decimal(500000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Woman:
@@ -185,17 +185,17 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(180000) && pIncome <= new decimal(300000))
 							{
-								lIncomeTax = (pIncome - new decimal(180000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(180000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(300000) && pIncome <= new decimal(500000))
 							{
-								lIncomeTax = new decimal(12000) + (pIncome - new decimal(300000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(12000) + (pIncome - new decimal(300000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(500000))
 							{
 								// 52000 is 12000, which is 10% of 120000, plus 40000 from the 20%
 								// slab.
-								lIncomeTax = new decimal(52000) + (pIncome - new decimal(500000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(52000) + (pIncome - new decimal(500000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Others:
@@ -205,16 +205,16 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(150000) && pIncome <= new decimal(300000))
 							{
-								lIncomeTax = (pIncome - new decimal(150000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(150000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(300000) && pIncome <= new decimal(500000))
 							{
-								lIncomeTax = new decimal(15000) + (pIncome - new decimal(300000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(15000) + (pIncome - new decimal(300000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(500000))
 							{
 								// 55000 is 15000, which is 10% of 150000, plus 40000.
-								lIncomeTax = new decimal(55000) + (pIncome - new decimal(500000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(55000) + (pIncome - new decimal(500000)) * 0.3m;
 							}
 							break;
 					}
@@ -232,17 +232,17 @@ namespace RENLEZA.TDS
                             }
                             else if(pIncome > new decimal(240000) && pIncome <= new decimal(300000))
                             {
-                                lIncomeTax = (pIncome - new decimal(240000))*Convert.ToDecimal(0.10);
+                                lIncomeTax = (pIncome - new decimal(240000))*0.1m;
                             }
                             else if (pIncome > new decimal(300000) && pIncome <= new decimal(500000))
                             {
                                 // 6000 is 10% of the 60000 between 240000 and 300000, and 46000
                                 // adds 40000.
-                                lIncomeTax = new decimal(6000) + (pIncome - new decimal(300000))*Convert.ToDecimal(0.20);
+                                lIncomeTax = new decimal(6000) + (pIncome - new decimal(300000))*0.2m;
                             }
                             else if (pIncome > new decimal(500000))
                             {
-                                lIncomeTax = new decimal(46000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.30);
+                                lIncomeTax = new decimal(46000) + (pIncome - new decimal(500000))*0.3m;
                             }
                             break;
                         case Const.EnumCategory.Woman:
@@ -252,16 +252,16 @@ namespace RENLEZA.TDS
                             }
                             else if (pIncome > new decimal(190000) && pIncome <= new decimal(300000))
                             {
-                                lIncomeTax = (pIncome - new decimal(190000))*Convert.ToDecimal(0.10);
+                                lIncomeTax = (pIncome - new decimal(190000))*0.1m;
                             }
                             else if (pIncome > new decimal(300000) && pIncome <= new decimal(500000))
                             {
                                 // 11000 is 10% of 110000, and 51000 adds 40000.
-                                lIncomeTax = new decimal(11000) + (pIncome - new decimal(300000))*Convert.ToDecimal(0.20);
+                                lIncomeTax = new decimal(11000) + (pIncome - new decimal(300000))*0.2m;
                             }
                             else if (pIncome > new decimal(500000))
                             {
-                                lIncomeTax = new decimal(51000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.30);
+                                lIncomeTax = new decimal(51000) + (pIncome - new decimal(500000))*0.3m;
                             }
                             break;
                         case Const.EnumCategory.Others:
@@ -271,16 +271,16 @@ namespace RENLEZA.TDS
                             }
                             else if (pIncome > new decimal(160000) && pIncome <= new decimal(300000))
                             {
-                                lIncomeTax = (pIncome - new decimal(160000))*Convert.ToDecimal(0.10);
+                                lIncomeTax = (pIncome - new decimal(160000))*0.1m;
                             }
                             else if (pIncome > new decimal(300000) && pIncome <= new decimal(500000))
                             {
                                 // 14000 is 10% of 140000, and 54000 adds 40000.
-                                lIncomeTax = new decimal(14000) + (pIncome - new decimal(300000))*Convert.ToDecimal(0.20);
+                                lIncomeTax = new decimal(14000) + (pIncome - new decimal(300000))*0.2m;
                             }
                             else if (pIncome > new decimal(500000))
                             {
-                                lIncomeTax = new decimal(54000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.30);
+                                lIncomeTax = new decimal(54000) + (pIncome - new decimal(500000))*0.3m;
                             }
                             break;
                     }
@@ -299,16 +299,16 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(240000) && pIncome <= new decimal(500000))
 							{
-								lIncomeTax = (pIncome - new decimal(240000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(240000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 							{
 								// 26000 is 10% of 260000, and 86000 adds 20% of 300000.
-								lIncomeTax = new decimal(26000) + (pIncome - new decimal(500000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(26000) + (pIncome - new decimal(500000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(800000))
 							{
-								lIncomeTax = new decimal(86000) + (pIncome - new decimal(800000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(86000) + (pIncome - new decimal(800000)) * 0.3m;
 							}
 							break;
 						case Const.EnumCategory.Woman:
@@ -318,16 +318,16 @@ namespace RENLEZA.TDS
 							}
 							else if(pIncome > new decimal(190000) && pIncome <= new decimal(500000))
 							{
-								lIncomeTax = (pIncome - new decimal(190000)) * Convert.ToDecimal(0.10);
+								lIncomeTax = (pIncome - new decimal(190000)) * 0.1m;
 							}
 							else if(pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 							{
 								// 31000 is 10% of 310000, and 91000 adds 60000.
-								lIncomeTax = new decimal(31000) + (pIncome - new decimal(500000)) * Convert.ToDecimal(0.20);
+								lIncomeTax = new decimal(31000) + (pIncome - new decimal(500000)) * 0.2m;
 							}
 							else if(pIncome > new decimal(800000))
 							{
-								lIncomeTax = new decimal(91000) + (pIncome - new decimal(800000)) * Convert.ToDecimal(0.30);
+								lIncomeTax = new decimal(91000) + (pIncome - new decimal(800000)) * 0.3m;
 							}
 						    break;
 						case Const.EnumCategory.Others:
@@ -337,16 +337,16 @@ namespace RENLEZA.TDS
                             }
                             else if (pIncome > new decimal(160000) && pIncome <= new decimal(500000))
                             {
-                                lIncomeTax = (pIncome - new decimal(160000))*Convert.ToDecimal(0.10);
+                                lIncomeTax = (pIncome - new decimal(160000))*0.1m;
                             }
                             else if (pIncome > new decimal(500000) && pIncome <= new decimal(800000))
                             {
                                 // 34000 is 10% of 340000, and 94000 adds 60000.
-                                lIncomeTax = new decimal(34000)+(pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                lIncomeTax = new decimal(34000)+(pIncome - new decimal(500000))*0.2m;
                             }
                             else if (pIncome > new decimal(800000))
                             {
-                                lIncomeTax = new decimal(94000)+(pIncome - new decimal(800000))*Convert.ToDecimal(0.30);
+                                lIncomeTax = new decimal(94000)+(pIncome - new decimal(800000))*0.3m;
                             }
 							break;
 					}
@@ -367,12 +367,12 @@ namespace RENLEZA.TDS
 	                    }
 	                    else if (pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 	                    {
-	                        lIncomeTax = (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+	                        lIncomeTax = (pIncome - new decimal(500000))*0.2m;
 	                    }
 	                    else if (pIncome > new decimal(800000))
 	                    {
 	                        // 60000 is 20% of the 300000 between 500000 and 800000.
-	                        lIncomeTax = new decimal(60000) + (pIncome - new decimal(800000))*Convert.ToDecimal(0.30);
+	                        lIncomeTax = new decimal(60000) + (pIncome - new decimal(800000))*0.3m;
 	                    }
 	                    break;
 	                case Const.EnumCategory.SeniorCitizen60:
@@ -382,16 +382,16 @@ namespace RENLEZA.TDS
 	                    }
 	                    else if (pIncome > new decimal(250000) && pIncome <= new decimal(500000))
 	                    {
-	                        lIncomeTax = (pIncome - new decimal(250000))*Convert.ToDecimal(0.10);
+	                        lIncomeTax = (pIncome - new decimal(250000))*0.1m;
 	                    }
 	                    else if (pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 	                    {
 	                        // 25000 is 10% of 250000, and 85000 adds 60000.
-	                        lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+	                        lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*0.2m;
 	                    }
 	                    else if (pIncome > new decimal(800000))
 	                    {
-	                        lIncomeTax = new decimal(85000) + (pIncome - new decimal(800000))*Convert.ToDecimal(0.30);
+	                        lIncomeTax = new decimal(85000) + (pIncome - new decimal(800000))*0.3m;
 	                    }
 	                    break;
 	                case Const.EnumCategory.Woman:
@@ -401,15 +401,15 @@ namespace RENLEZA.TDS
 	                    }
 	                    else if (pIncome > new decimal(190000) && pIncome <= new decimal(500000))
 	                    {
-	                        lIncomeTax = (pIncome - new decimal(190000))*Convert.ToDecimal(0.10);
+	                        lIncomeTax = (pIncome - new decimal(190000))*0.1m;
 	                    }
 	                    else if (pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 	                    {
-	                        lIncomeTax = new decimal(31000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+	                        lIncomeTax = new decimal(31000) + (pIncome - new decimal(500000))*0.2m;
 	                    }
 	                    else if (pIncome > new decimal(800000))
 	                    {
-	                        lIncomeTax = new decimal(91000) + (pIncome - new decimal(800000))*Convert.ToDecimal(0.30);
+	                        lIncomeTax = new decimal(91000) + (pIncome - new decimal(800000))*0.3m;
 	                    }
 	                    break;
 	                case Const.EnumCategory.Others:
@@ -419,16 +419,16 @@ namespace RENLEZA.TDS
 	                    }
 	                    else if (pIncome > new decimal(180000) && pIncome <= new decimal(500000))
 	                    {
-	                        lIncomeTax = (pIncome - new decimal(180000))*Convert.ToDecimal(0.10);
+	                        lIncomeTax = (pIncome - new decimal(180000))*0.1m;
 	                    }
 	                    else if (pIncome > new decimal(500000) && pIncome <= new decimal(800000))
 	                    {
 	                        // 32000 is 10% of 320000, and 92000 adds 60000.
-	                        lIncomeTax = new decimal(32000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+	                        lIncomeTax = new decimal(32000) + (pIncome - new decimal(500000))*0.2m;
 	                    }
 	                    else if (pIncome > new decimal(800000))
 	                    {
-	                        lIncomeTax = new decimal(92000) + (pIncome - new decimal(800000))*Convert.ToDecimal(0.30);
+	                        lIncomeTax = new decimal(92000) + (pIncome - new decimal(800000))*0.3m;
 	                    }
 	                    break;
 	            }
@@ -446,12 +446,12 @@ namespace RENLEZA.TDS
 								}
 								else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 								{
-									lIncomeTax = (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+									lIncomeTax = (pIncome - new decimal(500000))*0.2m;
 								}
 								else if (pIncome > new decimal(1000000))
 								{
 									// 100000 is 20% of the 500000 between 500000 and 1000000.
-									lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+									lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*0.3m;
 								}
 								break;
 							case Const.EnumCategory.SeniorCitizen60:
@@ -461,16 +461,16 @@ namespace RENLEZA.TDS
 								}
 								else if (pIncome > new decimal(250000) && pIncome <= new decimal(500000))
 								{
-									lIncomeTax = (pIncome - new decimal(250000))*Convert.ToDecimal(0.10);
+									lIncomeTax = (pIncome - new decimal(250000))*0.1m;
 								}
 								else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 								{
-									lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+									lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*0.2m;
 								}
 								else if (pIncome > new decimal(1000000))
 								{
 									// 125000 is 25000 from the 10% slab plus 100000.
-									lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+									lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*0.3m;
 								}
 								break;
                             // From 2012-13 women and others share one set of slabs.
@@ -482,16 +482,16 @@ namespace RENLEZA.TDS
                                 }
                                 else if(pIncome > new decimal(200000) && pIncome <= new decimal(500000))
                                 {
-                                    lIncomeTax = (pIncome - new decimal(200000))*Convert.ToDecimal(0.10);
+                                    lIncomeTax = (pIncome - new decimal(200000))*0.1m;
                                 }
                                 else if(pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(30000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                    lIncomeTax = new decimal(30000) + (pIncome - new decimal(500000))*0.2m;
                                 }
                                 else if (pIncome > new decimal(1000000))
                                 {
                                     // 130000 is 30000 from the 10% slab plus 100000.
-                                    lIncomeTax = new decimal(130000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+                                    lIncomeTax = new decimal(130000) + (pIncome - new decimal(1000000))*0.3m;
                                 }
                                 break;
 						}
@@ -510,11 +510,11 @@ namespace RENLEZA.TDS
 			                        }
 			                        else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 			                        {
-			                            lIncomeTax = (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+			                            lIncomeTax = (pIncome - new decimal(500000))*0.2m;
 			                        }
 			                        else if (pIncome > new decimal(1000000))
 			                        {
-			                            lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+			                            lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*0.3m;
 			                        }
 			                        break;
 			                    case Const.EnumCategory.SeniorCitizen60:
@@ -524,15 +524,15 @@ namespace RENLEZA.TDS
 			                        }
 			                        else if (pIncome > new decimal(250000) && pIncome <= new decimal(500000))
 			                        {
-			                            lIncomeTax = (pIncome - new decimal(250000))*Convert.ToDecimal(0.10);
+			                            lIncomeTax = (pIncome - new decimal(250000))*0.1m;
 			                        }
 			                        else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 			                        {
-			                            lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+			                            lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*0.2m;
 			                        }
 			                        else if (pIncome > new decimal(1000000))
 			                        {
-			                            lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+			                            lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*0.3m;
 			                        }
 			                        break;
 			                    case Const.EnumCategory.Others:
@@ -543,15 +543,15 @@ namespace RENLEZA.TDS
 			                        }
 			                        else if (pIncome > new decimal(200000) && pIncome <= new decimal(500000))
 			                        {
-			                            lIncomeTax = (pIncome - new decimal(200000))*Convert.ToDecimal(0.10);
+			                            lIncomeTax = (pIncome - new decimal(200000))*0.1m;
 			                        }
 			                        else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 			                        {
-			                            lIncomeTax = new decimal(30000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+			                            lIncomeTax = new decimal(30000) + (pIncome - new decimal(500000))*0.2m;
 			                        }
 			                        else if (pIncome > new decimal(1000000))
 			                        {
-			                            lIncomeTax = new decimal(130000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+			                            lIncomeTax = new decimal(130000) + (pIncome - new decimal(1000000))*0.3m;
 			                        }
 			                        break;
 			                }
@@ -586,11 +586,11 @@ namespace RENLEZA.TDS
 								}
 								else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 								{
-									lIncomeTax = (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+									lIncomeTax = (pIncome - new decimal(500000))*0.2m;
 								}
 								else if (pIncome > new decimal(1000000))
 								{
-									lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+									lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*0.3m;
 								}
 								break;
 							case Const.EnumCategory.SeniorCitizen60:
@@ -600,17 +600,17 @@ namespace RENLEZA.TDS
 								}
 								else if (pIncome > new decimal(300000) && pIncome <= new decimal(500000))
 								{
-									lIncomeTax = (pIncome - new decimal(300000))*Convert.ToDecimal(0.10);
+									lIncomeTax = (pIncome - new decimal(300000))*0.1m;
 								}
 								else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
 								{
 									// 20000 is 10% of the 200000 between 300000 and 500000, and
 									// 120000 adds 100000.
-									lIncomeTax = new decimal(20000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+									lIncomeTax = new decimal(20000) + (pIncome - new decimal(500000))*0.2m;
 								}
 								else if (pIncome > new decimal(1000000))
 								{
-									lIncomeTax = new decimal(120000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+									lIncomeTax = new decimal(120000) + (pIncome - new decimal(1000000))*0.3m;
 								}
 								break;
                             case Const.EnumCategory.Others:
@@ -621,16 +621,16 @@ namespace RENLEZA.TDS
                                 }
                                 else if(pIncome > new decimal(250000) && pIncome <= new decimal(500000))
                                 {
-                                    lIncomeTax = (pIncome - new decimal(250000))*Convert.ToDecimal(0.10);
+                                    lIncomeTax = (pIncome - new decimal(250000))*0.1m;
                                 }
                                 else if(pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
                                 {
                                     // 25000 is 10% of 250000, and 125000 adds 100000.
-                                    lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                    lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*0.2m;
                                 }
                                 else if (pIncome > new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+                                    lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*0.3m;
                                 }
                                 break;
 						}
@@ -661,11 +661,11 @@ namespace RENLEZA.TDS
                                 }
                                 else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
                                 {
-                                    lIncomeTax = (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                    lIncomeTax = (pIncome - new decimal(500000))*0.2m;
                                 }
                                 else if (pIncome > new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+                                    lIncomeTax = new decimal(100000) + (pIncome - new decimal(1000000))*0.3m;
                                 }
                                 break;
                             case Const.EnumCategory.SeniorCitizen60:
@@ -675,15 +675,15 @@ namespace RENLEZA.TDS
                                 }
                                 else if (pIncome > new decimal(300000) && pIncome <= new decimal(500000))
                                 {
-                                    lIncomeTax = (pIncome - new decimal(300000))*Convert.ToDecimal(0.10);
+                                    lIncomeTax = (pIncome - new decimal(300000))*0.1m;
                                 }
                                 else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(20000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                    lIncomeTax = new decimal(20000) + (pIncome - new decimal(500000))*0.2m;
                                 }
                                 else if (pIncome > new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(120000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+                                    lIncomeTax = new decimal(120000) + (pIncome - new decimal(1000000))*0.3m;
                                 }
                                 break;
                             case Const.EnumCategory.Others:
@@ -694,15 +694,15 @@ namespace RENLEZA.TDS
                                 }
                                 else if (pIncome > new decimal(250000) && pIncome <= new decimal(500000))
                                 {
-                                    lIncomeTax = (pIncome - new decimal(250000))*Convert.ToDecimal(0.10);
+                                    lIncomeTax = (pIncome - new decimal(250000))*0.1m;
                                 }
                                 else if (pIncome > new decimal(500000) && pIncome <= new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*Convert.ToDecimal(0.20);
+                                    lIncomeTax = new decimal(25000) + (pIncome - new decimal(500000))*0.2m;
                                 }
                                 else if (pIncome > new decimal(1000000))
                                 {
-                                    lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*Convert.ToDecimal(0.30);
+                                    lIncomeTax = new decimal(125000) + (pIncome - new decimal(1000000))*0.3m;
                                 }
                                 break;
                         }
@@ -745,7 +745,7 @@ namespace RENLEZA.TDS
                     // just over the limit pays 10% of its whole tax.
                     if (pIncome > new decimal(1000000))
                     {
-                        lSurcharge = pIncomeTax * Convert.ToDecimal(0.10);
+                        lSurcharge = pIncomeTax * 0.1m;
                     }
                     break;
 			    #endregion
@@ -767,9 +767,9 @@ namespace RENLEZA.TDS
 	                        // taken as the extra slab tax, and the rest is the most the surcharge
 	                        // may take. surcharge_rate holds that 30% amount, not a rate.
 	                        total_income = pIncome - new decimal(10000000);
-	                        surcharge_rate = total_income*Convert.ToDecimal(0.30);
+	                        surcharge_rate = total_income*0.3m;
 	                        marginal_relief = total_income - surcharge_rate;
-	                        decimal surcharge_higher = pIncomeTax*Convert.ToDecimal(0.10);
+	                        decimal surcharge_higher = pIncomeTax*0.1m;
 	                        // For others, income 10100000 gives 2860000 tax. 10% of that is
 	                        // 286000, but 70% of the 100000 excess is 70000, so the surcharge is
 	                        // 70000.
@@ -791,12 +791,12 @@ namespace RENLEZA.TDS
                     {
                         decimal total_income, surcharge_rate, marginal_relief;
                         total_income = pIncome - new decimal(10000000);
-                        surcharge_rate = total_income * Convert.ToDecimal(0.30);
+                        surcharge_rate = total_income * 0.3m;
                         marginal_relief = total_income - surcharge_rate;
                         // This is the same cap at 12%. For others, income 20000000 gives 5825000
                         // tax. 12% is 699000, which is below the 7000000 cap, so the full 699000
                         // applies.
-                        decimal surcharge_higher = pIncomeTax * Convert.ToDecimal(0.12);
+                        decimal surcharge_higher = pIncomeTax * 0.12m;
                         if (marginal_relief < surcharge_higher)
                         {
                             lSurcharge = marginal_relief;
@@ -813,11 +813,11 @@ namespace RENLEZA.TDS
                     {
                         decimal total_income, surcharge_rate, marginal_relief;
                         total_income = pIncome - new decimal(10000000);
-                        surcharge_rate = total_income * Convert.ToDecimal(0.30);
+                        surcharge_rate = total_income * 0.3m;
                         marginal_relief = total_income - surcharge_rate;
                         // This is the same cap at 15%, for every year code not listed, including
                         // codes earlier than 2005-06.
-                        decimal surcharge_higher = pIncomeTax * Convert.ToDecimal(0.15);
+                        decimal surcharge_higher = pIncomeTax * 0.15m;
                         if (marginal_relief < surcharge_higher)
                         {
                             lSurcharge = marginal_relief;
@@ -843,11 +843,11 @@ namespace RENLEZA.TDS
 
 			if (pFinYear == 200607)
 			{
-				lCess = pSurcharge * Convert.ToDecimal(0.02);
+				lCess = pSurcharge * 0.02m;
 			}
 			else
 			{
-				lCess = pSurcharge * Convert.ToDecimal(0.03);
+				lCess = pSurcharge * 0.03m;
 			}
 
 			return lCess;
