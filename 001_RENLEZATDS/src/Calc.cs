@@ -762,13 +762,13 @@ namespace RENLEZA.TDS
 	                    // From 2013-14 the surcharge starts only above 10000000.
 	                    if (pIncome > new decimal(10000000))
 	                    {
-	                        decimal total_income, surcharge_rate, marginal_relief;
+	                        decimal excess_income, excess_tax, marginal_relief;
 	                        // The cap is 70% of the income above the limit: 30% of that excess is
 	                        // taken as the extra slab tax, and the rest is the most the surcharge
-	                        // may take. surcharge_rate holds that 30% amount, not a rate.
-	                        total_income = pIncome - new decimal(10000000);
-	                        surcharge_rate = total_income*0.3m;
-	                        marginal_relief = total_income - surcharge_rate;
+	                        // may take.
+	                        excess_income = pIncome - new decimal(10000000);
+	                        excess_tax = excess_income*0.3m;
+	                        marginal_relief = excess_income - excess_tax;
 	                        decimal surcharge_higher = pIncomeTax*0.1m;
 	                        // For others, income 10100000 gives 2860000 tax. 10% of that is
 	                        // 286000, but 70% of the 100000 excess is 70000, so the surcharge is
@@ -789,10 +789,10 @@ namespace RENLEZA.TDS
                 case 201516:
                     if (pIncome > new decimal(10000000))
                     {
-                        decimal total_income, surcharge_rate, marginal_relief;
-                        total_income = pIncome - new decimal(10000000);
-                        surcharge_rate = total_income * 0.3m;
-                        marginal_relief = total_income - surcharge_rate;
+                        decimal excess_income, excess_tax, marginal_relief;
+                        excess_income = pIncome - new decimal(10000000);
+                        excess_tax = excess_income * 0.3m;
+                        marginal_relief = excess_income - excess_tax;
                         // This is the same cap at 12%. For others, income 20000000 gives 5825000
                         // tax. 12% is 699000, which is below the 7000000 cap, so the full 699000
                         // applies.
@@ -811,10 +811,10 @@ namespace RENLEZA.TDS
                 default:
                     if (pIncome > new decimal(10000000))
                     {
-                        decimal total_income, surcharge_rate, marginal_relief;
-                        total_income = pIncome - new decimal(10000000);
-                        surcharge_rate = total_income * 0.3m;
-                        marginal_relief = total_income - surcharge_rate;
+                        decimal excess_income, excess_tax, marginal_relief;
+                        excess_income = pIncome - new decimal(10000000);
+                        excess_tax = excess_income * 0.3m;
+                        marginal_relief = excess_income - excess_tax;
                         // This is the same cap at 15%, for every year code not listed, including
                         // codes earlier than 2005-06.
                         decimal surcharge_higher = pIncomeTax * 0.15m;
@@ -837,17 +837,17 @@ namespace RENLEZA.TDS
 		/// The cess is a flat share of the amount passed in: 2% for 2006-07 and 3% for every other
 		/// code, 2005-06 included. For example, 50000 gives 1500.
 		/// </summary>
-		public static decimal CalculateCess(int pFinYear, decimal pSurcharge)
+		public static decimal CalculateCess(int pFinYear, decimal pAmount)
 		{
 			decimal lCess = new decimal(0);
 
 			if (pFinYear == 200607)
 			{
-				lCess = pSurcharge * 0.02m;
+				lCess = pAmount * 0.02m;
 			}
 			else
 			{
-				lCess = pSurcharge * 0.03m;
+				lCess = pAmount * 0.03m;
 			}
 
 			return lCess;
@@ -858,19 +858,19 @@ namespace RENLEZA.TDS
 		/// </summary>
 		public static decimal GetCapter6ALimit(int pFinYear)
 		{
-            decimal l1 = new decimal(0);
+            decimal lLimit = new decimal(0);
             // Year codes compare in date order because the start year leads. Every code up to
             // 201314, including earlier years, gets 100000, and every later code gets 150000.
             if (pFinYear <= 201314)
             {
-                l1 = new decimal(100000);
+                lLimit = new decimal(100000);
             }
             else
             {
-                l1 = new decimal(150000);
+                lLimit = new decimal(150000);
             }
 
-		    return l1;
+		    return lLimit;
 		}
 
     }
