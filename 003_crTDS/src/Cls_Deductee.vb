@@ -10,7 +10,7 @@ Public Class Cls_Deductee
   Public Name As String
   Public Category As RENLEZA.TDS.Const.EnumCategory
 
-  Public Function [For](ByVal pbln As Boolean) As String
+  Public Function GetPANRefNo(ByVal pbln As Boolean) As String
     Return PANRefNo
   End Function
 

@@ -21,7 +21,7 @@ Public Class Frm_CR2
 
       For Each oSalary As Cls_Salary In objBatch.CompanySettings.SalaryCollection
         With oSalary
-          lvwSD.Items.Add(New ListViewItem(New String() {.SalarySNo, .Employee.PAN, .Employee.[For](False), .Employee.Name,
+          lvwSD.Items.Add(New ListViewItem(New String() {.SalarySNo, .Employee.PAN, .Employee.GetPANRefNo(False), .Employee.Name,
             .Employee.GetCategoryStr(), .FromDate, .ToDate, .TotalSalary, .Section16_2 + .Section16_3, .IncomeChargeable,
             .TotalOtherIncome, .TotalGrossIncome, .Sec80CCE + .Sec80CCF + .SecOther, .TotalTaxableIncome,
             .NetIncomeTaxPayble, .TotalTDS, .TDSDifference}, .ImageIndex))

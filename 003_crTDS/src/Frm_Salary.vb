@@ -566,7 +566,7 @@ Public Class Frm_Salary
           With objSalary
             lvwItem.Tag = .SalaryID
             lvwItem.SubItems.Add(.Employee.PAN)
-            lvwItem.SubItems.Add(.Employee.[For](False))
+            lvwItem.SubItems.Add(.Employee.GetPANRefNo(False))
             lvwItem.SubItems.Add(.Employee.Name)
             lvwItem.SubItems.Add(.Employee.GetCategoryStr())
             lvwItem.SubItems.Add(.FromDate)
@@ -588,7 +588,7 @@ Public Class Frm_Salary
             ' Sub-item indexes 1 to 16 must follow the order in which the AddNew branch adds the
             ' columns.
             lvwItem.SubItems(1).Text = .Employee.PAN
-            lvwItem.SubItems(2).Text = .Employee.[For](False)
+            lvwItem.SubItems(2).Text = .Employee.GetPANRefNo(False)
             lvwItem.SubItems(3).Text = .Employee.Name
             lvwItem.SubItems(4).Text = .Employee.GetCategoryStr()
             lvwItem.SubItems(5).Text = .FromDate
