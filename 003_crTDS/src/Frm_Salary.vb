@@ -101,7 +101,7 @@ Public Class Frm_Salary
     Try
       If cmbEmployee.SelectedIndex = -1 Then Exit Sub
 
-      Dim objDeductee As New Cls_Deductee
+      Dim objDeductee As Cls_Deductee
       ' Value is the 1-based position assigned in Load.
       objDeductee = objBatch.CompanySettings.GetDeductee(CType(cmbEmployee.SelectedItem, myList).Value)
       lblPAN.Text = objDeductee.PAN
