@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules the salary jobs rest on.
+''' The rules the salary form rests on.
 ''' </summary>
 Public Class RulesTests
   ''' <summary>

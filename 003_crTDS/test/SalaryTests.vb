@@ -1,6 +1,7 @@
 ''' <summary>
-''' The salary jobs, each run through the program as it starts: Frm_CR2 and the Frm_Salary it
-''' opens. The sample batch has records 1 (row 0, employee 1) and 2 (row 1, employee 3).
+''' The salary records listed, added, edited and corrected, each run through the program as it
+''' starts: Frm_CR2 and the Frm_Salary it opens. The sample batch has records 1 (row 0, employee 1)
+''' and 2 (row 1, employee 3).
 ''' </summary>
 Public Class SalaryTests
   <Test> Public Sub StartListsTheBatch()
